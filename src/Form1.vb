@@ -76,19 +76,13 @@ Public Class Form1
 
             If words(0) = "hibernate" Then
 
-                Call Shell("cmd.exe", AppWinStyle.MinimizedFocus)
-                ' SendKeys types into whichever window is active, so this relies on the cmd window
-                ' Shell just opened having focus.
-                SendKeys.Send("shutdown /h")
-                SendKeys.Send("{ENTER}")
+                Call Shell("cmd.exe /k shutdown /h", AppWinStyle.MinimizedFocus)
 
             End If
 
             If words(0) = "defrag-c" Then
 
-                Call Shell("cmd.exe", AppWinStyle.MinimizedFocus)
-                SendKeys.Send("defrag c -f")
-                SendKeys.Send("{ENTER}")
+                Call Shell("cmd.exe /k defrag c: -f", AppWinStyle.MinimizedFocus)
 
             End If
 

@@ -91,8 +91,8 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub HibernateAndDefragStartCmdAndGoOn()
-        Assert.Equal({Stubs & "/cmd.exe", Stubs & "/cmd.exe"}, Calls("hibernate", "defrag-c"))
+    Public Sub HibernateAndDefragHandTheirCommandToCmd()
+        Assert.Equal({Stubs & "/cmd.exe /k defrag c: -f", Stubs & "/cmd.exe /k shutdown /h"}, Calls("hibernate", "defrag-c"))
     End Sub
 
     <Fact>
