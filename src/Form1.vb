@@ -16,14 +16,12 @@ Public Class Form1
         ListBox1.Items.Clear()
         ListBox1.Items.AddRange(TextBox1.Lines)
 
-        Dim str As String
         Dim words() As String
 
         For i As Integer = 0 To ListBox1.Items.Count - 1
-            str = ListBox1.Items(i)
             ' This splits on single spaces, so "print  hi" gives an empty second word. A blank
             ' line yields one empty word and matches no command.
-            words = Split(str, " ")
+            words = Split(ListBox1.Items(i), " ")
 
             If words(0) = "print" Then
 
